@@ -667,7 +667,7 @@ Public Class CSetupCalibration
     End Function
 
     Public Function GetDeckTeachPointForLocation(ByRef Name As String) As CTeachPoint
-        GetDeckTeachPointForLocation = m_DeckSetupCalib.DeckElement(Name).TeachPoint
+        GetDeckTeachPointForLocation = m_DeckSetupCalib.DeckElementForLocation(Name).TeachPoint
 
     End Function
     Public Function GetHeadTeachPointForDevice(ByRef Name As String) As CTeachPoint
