@@ -146,9 +146,9 @@ Partial Public Class ControlGUI
 
         m_DeckSetupCalib = CType(m_SetupCalib.DeckSetupCalib, CDeckSetupCalib)
         m_HeadSetupCalib = CType(m_SetupCalib.HeadSetupCalib, CHeadSetupCalib)
-        m_GantrySetupCalib = CType(m_SetupCalib.GantrySetupCalib, CGantrySetupCalib)
-        m_MainArraySetupCalib = CType(m_SetupCalib.MainArraySetupCalib, CMainArraySetupCalib)
-        m_Z8SetupCalib = CType(m_SetupCalib.Z8SetupCalib, CZ8SetupCalib)
+        m_GantrySetupCalib = CType(m_SetupCalib.GantrySetupCalib, DCC.GantryDCC.CSetupCalibration)
+        m_MainArraySetupCalib = CType(m_SetupCalib.MainArraySetupCalib, DCC.MainArrayDCC.CSetupCalibration)
+        m_Z8SetupCalib = CType(m_SetupCalib.Z8SetupCalib, DCC.Z8DCC.CSetupCalibration)
 
         ' Absolute positions are set before CreateCopy, so the snapshot holds them.
         SetAbsolutePositions()
@@ -178,7 +178,7 @@ Partial Public Class ControlGUI
         End If
 
 
-        m_ActDeckElement = CType(m_DeckSetupCalib.Item(m_DeckSetupCalib.ReferenceLoc), CDeckElement)
+        m_ActDeckElement = CType(m_DeckSetupCalib.DeckElementForLocation(m_DeckSetupCalib.ReferenceLoc), CDeckElement)
         Call AddLocation(0, (m_DeckSetupCalib.ReferenceLoc), False)
         Call EstablishDeviceAndArrayListToTeach()
         If m_MainArraySetupCalib IsNot Nothing Then

@@ -27,7 +27,7 @@ Partial Public Class ControlGUI
 
         ' This is assigned before any validation, so a selection that is rejected below still
         ' changes m_ActDeckElement.
-        m_ActDeckElement = m_DeckSetupCalib.Item(strLoc) 'Last locaiton selected
+        m_ActDeckElement = m_DeckSetupCalib.DeckElementForLocation(strLoc) 'Last locaiton selected
 
         If index = 0 Then 'reference location
             'Make sure that the location selected is ok for the instrument selected
@@ -404,7 +404,7 @@ ErrorHandler:
     Private Function GetDeckTeachPoint(ByRef LocationName As String) As CTeachPoint
         Dim objDeckElement As CDeckElement
 
-        objDeckElement = m_DeckSetupCalib.Item(LocationName)
+        objDeckElement = m_DeckSetupCalib.DeckElementForLocation(LocationName)
         ' The deck collection must contain LocationName, because TeachPoint is read from the
         ' returned element without a check.
         GetDeckTeachPoint = objDeckElement.TeachPoint
@@ -594,7 +594,7 @@ ErrorHandler:
         cmbTeachHead.Text = m_DeckSetupCalib.THeadTypText
 
         'valid location so get the locaiton reference object
-        m_ActDeckElement = m_DeckSetupCalib.Item(m_DeckSetupCalib.ReferenceLoc)
+        m_ActDeckElement = m_DeckSetupCalib.DeckElementForLocation(m_DeckSetupCalib.ReferenceLoc)
         'call add locaiton to draw the info onto the tb
         AddLocation(0, m_DeckSetupCalib.ReferenceLoc, False)
 

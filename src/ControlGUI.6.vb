@@ -7,9 +7,6 @@ Partial Public Class ControlGUI
     Implements MileVia.Shared.DCCInterfaces.IDvSetupCalibrationGUI
     Implements MileVia.Shared.GeneralInterfaces.IGActiveXCtrlTypeGUI
 
-    Private Const MAX_VALUE_FOR_XYZ As Single = 1000.0
-    Private Const MIN_VALUE_FOR_XYZ As Single = -1000.0
-
     Private m_IsInvalidDataEntry As Boolean = False
     Private m_DisplayErrorMessage As Boolean = True
 
