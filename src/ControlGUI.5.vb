@@ -147,9 +147,9 @@ Partial Public Class ControlGUI
                 ' exist in the deck collection.
                 objTPOfDeck = GetDeckTeachPoint(m_DeckSetupCalib.ReferenceLoc)
                 If bHalt Then
-                    txtX(index + 2).Text = "?"
-                    txtY(index + 2).Text = "?"
-                    txtZ(index + 2).Text = "?"
+                    txtX(index).Text = "?"
+                    txtY(index).Text = "?"
+                    txtZ(index).Text = "?"
                 Else
                     ' A through-deck position is the element offset, plus the reference position,
                     ' plus the teaching device's own head offset. The device offset stays 0 for

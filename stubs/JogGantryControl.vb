@@ -15,7 +15,7 @@ Namespace MileVia.Maestro.JogGantryControl
         Private ReadOnly m_lblPosition As New Label With {.AutoSize = True, .Location = New Point(8, 8)}
         Private ReadOnly m_cmbStep As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(8, 32), .Width = 80}
 
-        Public Property Vexta As CSysController
+        Private m_Vexta As CSysController
         Public Property VextaConnected As Boolean
         Public Property JogParent As enumJogParent
         Public Property MaxXSpeed As Single
@@ -54,6 +54,16 @@ Namespace MileVia.Maestro.JogGantryControl
             Controls.Add(capture)
             ShowPosition()
         End Sub
+
+        Public Property Vexta As CSysController
+            Get
+                Return m_Vexta
+            End Get
+            Set(ByVal Value As CSysController)
+                m_Vexta = Value
+                ShowPosition()
+            End Set
+        End Property
 
         Public ReadOnly Property IsConnected As Boolean
             Get
