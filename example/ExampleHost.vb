@@ -70,6 +70,7 @@ Public Module ExampleHost
             persist.BeginObjectLoad("ScHd")
             calib.Load(persist)
             persist.EndObjectLoad("ScDk")
+            calib.PopulateTipLength()
         Else
             Dim deck As CDeckSetupCalib = CType(calib.DeckSetupCalib, CDeckSetupCalib)
             deck.ReferenceLoc = FIRST_REFERENCE

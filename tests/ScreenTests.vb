@@ -247,6 +247,8 @@ Public Class ScreenTests
             host.SelectItem("_lstChoices_0", "Z-8:Lower")
             host.SetXYZ(2, "280", "470", "-60")
             host.Click("_cmdRecord_2")
+            host.SetText("_txtTeachTip_2", "50.5")
+            host.Click("_cmdTeachTip_2")
             host.Click("Save")
             host.SetXYZ(2, "1", "2", "3")
             host.Click("_cmdRecord_2")
@@ -260,6 +262,7 @@ Public Class ScreenTests
             host.SelectTab(2)
             host.SelectItem("_lstChoices_0", "Z-8:Lower")
             Assert.Equal({"280", "470", "-60"}, host.XYZ(2))
+            Assert.Equal(50.5F, host.Calib.Z8SetupCalib.TipLength)
         End Using
     End Sub
 End Class
