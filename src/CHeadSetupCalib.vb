@@ -158,9 +158,8 @@ Public Class CHeadSetupCalib
         Dim bOldTeachState As Boolean = False
 
         For Each oldTeachState As String In collOldTeachStates
-            ' This is a substring test: a state counts as legacy if it occurs anywhere inside a
-            ' legacy name. For example, "Array96" matches because it lies within "LVH-Array96".
-            If InStr(oldTeachState, teachState) Then
+            ' A state counts as legacy only when it is one of the legacy names.
+            If oldTeachState = teachState Then
                 bOldTeachState = True
             End If
         Next oldTeachState

@@ -186,13 +186,14 @@ Partial Public Class ControlGUI
             cmbTeachHead.Items.Add(HDTYPSTR_LVH)
         End If
 
-        If enumPlatformTypes.Zephyr <> m_MainArraySetupCalib.platformType Then
+        If m_MainArraySetupCalib IsNot Nothing AndAlso enumPlatformTypes.Zephyr <> m_MainArraySetupCalib.platformType Then
             cmbTeachHead.Items.Add(HDTYPSTR_NL100)
         End If
 
         cmbTeachHead.Items.Add(HDTYPSTR_UNKNOWN)
         ' Selects by exact text. The unknown entry is always added, but NL100 is left out on
-        ' Zephyr; a text with no matching entry yields index -1 and no selection.
+        ' Zephyr and without a main-array calibration; a text with no matching entry yields
+        ' index -1 and no selection.
         cmbTeachHead.SelectedIndex = cmbTeachHead.FindStringExact(m_DeckSetupCalib.THeadTypText)
 
         ' show only plate name if show plate details is unchecked
@@ -419,7 +420,7 @@ Partial Public Class ControlGUI
         lstAvailPointSeqs.Items.Clear()
         For Each pointSeqElem As CPointSequence In m_SetupCalib.PointSequences.ColPointSequences
             'ZEPHYR 
-            If enumPlatformTypes.Zephyr = m_MainArraySetupCalib.platformType Then
+            If m_MainArraySetupCalib IsNot Nothing AndAlso enumPlatformTypes.Zephyr = m_MainArraySetupCalib.platformType Then
                 'Zephyr available sequences
                 If pointSeqElem.Name = "LoadTips_Approach" Or _
                    pointSeqElem.Name = "LoadTips_Retract" Or _
@@ -438,7 +439,7 @@ Partial Public Class ControlGUI
         Dim pointSeqElem As CPointSequence
 
         ' On Zephyr, adding is refused before any name check.
-        If enumPlatformTypes.Zephyr = m_MainArraySetupCalib.platformType Then
+        If m_MainArraySetupCalib IsNot Nothing AndAlso enumPlatformTypes.Zephyr = m_MainArraySetupCalib.platformType Then
             MsgBox("Cannot Add or Copy/Paste Point sequence in Zephyr configuration", MsgBoxStyle.OkOnly, POPUP_TITLE)
             Exit Sub
         End If
@@ -470,7 +471,7 @@ Partial Public Class ControlGUI
         Dim pointSeqPoint As CPointSequencePoint
 
         ' On Zephyr, copying is refused before any name check.
-        If enumPlatformTypes.Zephyr = m_MainArraySetupCalib.platformType Then
+        If m_MainArraySetupCalib IsNot Nothing AndAlso enumPlatformTypes.Zephyr = m_MainArraySetupCalib.platformType Then
             MsgBox("Cannot Add or Copy/Paste Point sequence in Zephyr configuration", MsgBoxStyle.OkOnly, POPUP_TITLE)
             Exit Sub
         End If
@@ -553,7 +554,7 @@ Partial Public Class ControlGUI
     End Sub
 
     Private Sub cmdUp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUp.Click
-        If lstPoints.Items.Count <= 0 Or lstPoints.SelectedIndex = 0 Then Exit Sub
+        If lstPoints.Items.Count <= 0 Or lstPoints.SelectedIndex <= 0 Then Exit Sub
 
         Call SwapItems(CShort(lstPoints.SelectedIndex - 1), CShort(lstPoints.SelectedIndex))
         ' The index is read before RefreshPoints so the selection can be restored to follow the
@@ -566,7 +567,7 @@ Partial Public Class ControlGUI
     Private Sub cmdDown_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown.Click
         ' Count equal to SelectedIndex + 1 means the last point is selected and cannot move
         ' further down.
-        If lstPoints.Items.Count <= 0 Or lstPoints.Items.Count = lstPoints.SelectedIndex + 1 Then Exit Sub
+        If lstPoints.Items.Count <= 0 Or lstPoints.SelectedIndex < 0 Or lstPoints.Items.Count = lstPoints.SelectedIndex + 1 Then Exit Sub
 
         Call SwapItems(CShort(lstPoints.SelectedIndex), CShort(lstPoints.SelectedIndex + 1))
         ' The index is read before RefreshPoints so the selection can be restored to follow the
@@ -583,12 +584,12 @@ Partial Public Class ControlGUI
     Private Sub cmdDeletePointSeq_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDeletePointSeq.Click
 
         Dim PointSeqList As Collections.Generic.List(Of CPointSequence) = m_SetupCalib.PointSequences.ColPointSequences
-        ' Removes the collection item at the list's selected position. The last listed sequence is
+        ' Removes the sequence named by the list's selected entry. The last listed sequence is
         ' then selected and its points are shown.
-        PointSeqList.RemoveAt(lstAvailPointSeqs.SelectedIndex)
+        PointSeqList.Remove(m_SetupCalib.PointSequences.SearchForChoreograph(GetItemString(lstAvailPointSeqs, lstAvailPointSeqs.SelectedIndex)))
 
         Call RepopulateAvailList()
-        lstAvailPointSeqs.SetSelected(PointSeqList.Count - 1, True)
+        lstAvailPointSeqs.SetSelected(lstAvailPointSeqs.Items.Count - 1, True)
         Call RefreshPoints(True)
 
     End Sub

@@ -21,7 +21,7 @@ Partial Public Class ControlGUI
 
         If lRet = MsgBoxResult.Ok Then
             PointSeq = m_SetupCalib.PointSequences.GetChoreograph(txtPointSeqDesc.Text, enumTypeChoreograph.eChoreographApproach)
-            If lstPoints.Items.Count > 0 Then
+            If lstPoints.Items.Count > 0 And lstPoints.SelectedIndex >= 0 Then
                 ' A sequence is never emptied from here. Its last point must stay.
                 If lstPoints.Items.Count > 1 Then
                     ' The point is removed from the sequence before the list row, because removing

@@ -26,13 +26,13 @@ Partial Public Class ControlGUI
         For Each HeadElement As CHeadElement In m_HeadSetupCalib.HeadElementsCol
             If HeadElement.Designation = MAIN_ARRAY Then
                 If Not (m_MainArraySetupCalib Is Nothing) Then
-                    ' InStr gives a 1-based position or 0 when the text is absent, and the two
-                    ' results are joined with And under Option Strict Off.
-                    If (InStr(1, strInstrument, "HV", CompareMethod.Text)) And (InStr(1, HeadElement.State, "HV", CompareMethod.Text)) Then
+                    ' InStr gives a 1-based position or 0 when the text is absent, so each result is
+                    ' compared with 0 before the two are joined with And.
+                    If (InStr(1, strInstrument, "HV", CompareMethod.Text) > 0) And (InStr(1, HeadElement.State, "HV", CompareMethod.Text) > 0) Then
                         lstChoices(1).Items.Add(HeadElement.Designation + ":" + HeadElement.State)
-                    ElseIf (InStr(1, strInstrument, "LV", CompareMethod.Text)) And (InStr(1, HeadElement.State, "LV", CompareMethod.Text)) Then
+                    ElseIf (InStr(1, strInstrument, "LV", CompareMethod.Text) > 0) And (InStr(1, HeadElement.State, "LV", CompareMethod.Text) > 0) Then
                         lstChoices(1).Items.Add(HeadElement.Designation + ":" + HeadElement.State)
-                    ElseIf (InStr(1, strInstrument, "NL", CompareMethod.Text)) And (InStr(1, HeadElement.State, "NL", CompareMethod.Text)) Then
+                    ElseIf (InStr(1, strInstrument, "NL", CompareMethod.Text) > 0) And (InStr(1, HeadElement.State, "NL", CompareMethod.Text) > 0) Then
                         lstChoices(1).Items.Add(HeadElement.Designation + ":" + HeadElement.State)
                     ElseIf (InStr(1, strInstrument, "LV", CompareMethod.Text)) And (HeadElement.State = PRESS_STATION Or _
                                                                 HeadElement.State = "FrontLoadParkingStation" Or _
@@ -44,14 +44,14 @@ Partial Public Class ControlGUI
                 End If
 
             Else
-                If (InStr(1, strInstrument, "LV", CompareMethod.Text)) And ((InStr(1, HeadElement.State, "PRESS", CompareMethod.Text)) Or (InStr(1, HeadElement.State, "PARKING", CompareMethod.Text))) Then
+                If (InStr(1, strInstrument, "LV", CompareMethod.Text) > 0) And ((InStr(1, HeadElement.State, "PRESS", CompareMethod.Text) > 0) Or (InStr(1, HeadElement.State, "PARKING", CompareMethod.Text) > 0)) Then
                     ' Only the displayed text is respelled; the element's State keeps its
                     ' spelling.
                     lstChoices(0).Items.Add(HeadElement.Designation + ":" + ReplaceString(HeadElement.State, "Shukker", "Shucker"))
                 Else
                     ' On instruments without LV in the head types, an element is left out when its
                     ' State contains PRESS or its Designation contains PARKING.
-                    If Not ((InStr(1, HeadElement.State, "PRESS", CompareMethod.Text)) Or (InStr(1, HeadElement.Designation, "PARKING", CompareMethod.Text))) Then
+                    If Not ((InStr(1, HeadElement.State, "PRESS", CompareMethod.Text) > 0) Or (InStr(1, HeadElement.Designation, "PARKING", CompareMethod.Text) > 0)) Then
                         lstChoices(0).Items.Add(HeadElement.Designation + ":" + ReplaceString(HeadElement.State, "Shukker", "Shucker"))
                     End If
                 End If

@@ -278,7 +278,7 @@ Module ModUtilities
         ' Any runtime error below is skipped, and the function returns strSource as it stood at
         ' that point.
         On Error Resume Next
-        Dim nIndex As Short
+        Dim nIndex As Integer
         Dim strLeft As String
         Dim strRight As String
         Dim strSource As String
@@ -293,8 +293,8 @@ Module ModUtilities
             strLeft = Microsoft.VisualBasic.Left(strSource, nIndex)
             strRight = Microsoft.VisualBasic.Right(strSource, Len(strSource) - nIndex - Len(Find))
             strSource = strLeft & Replace & strRight
-            ' Search again
-            nIndex = InStr(nIndex, strSource, Find)
+            ' Search again, after the text just put in
+            nIndex = InStr(nIndex + Len(Replace) + 1, strSource, Find)
         End While
         ReplaceString = strSource
 

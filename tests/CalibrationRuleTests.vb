@@ -42,6 +42,7 @@ Public Class CalibrationRuleTests
         For Each state In {"LVH-Mandrel384", "Array96", "LVH-96 Cannula", "HVH-96 Disposable Tips"}
             source.AddHeadElement(NewHeadElement("MainArray", state, 0, 0, 0))
         Next
+        source.AddHeadElement(NewHeadElement("Barcode", "", 0, 0, 0))
         Dim persist As New CXmlPersistObject
         persist.BeginObjectSave("Test")
         source.Save(persist)
@@ -49,6 +50,18 @@ Public Class CalibrationRuleTests
         Dim loaded As New CHeadSetupCalib
         persist.BeginObjectLoad("Test")
         loaded.Load(persist)
-        Assert.Equal({"HVH-96 Disposable Tips", "LVH-96 Cannula"}, loaded.HeadElementsCol.Select(Function(e) e.State))
+        Assert.Equal({"MainArray:Array96", "MainArray:HVH-96 Disposable Tips", "MainArray:LVH-96 Cannula", "Barcode:"},
+                     loaded.HeadElementsCol.Select(Function(e) e.Designation & ":" & e.State))
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceStringReplacesEachOccurrenceOnce()
+        Dim replaceString = GetType(CSetupCalibration).Assembly.GetType("MileVia.Maestro.MaestroHOC.ModUtilities").GetMethod("ReplaceString")
+        Assert.Equal("ShuckerShucker", replaceString.Invoke(Nothing, {"ShukkerShukker", "Shukker", "Shucker"}))
+        Dim result As Object = Nothing
+        Dim worker As New Threading.Thread(Sub() result = replaceString.Invoke(Nothing, {"Z8Shukker", "Shukker", "Shukkers"})) With {.IsBackground = True}
+        worker.Start()
+        worker.Join(TimeSpan.FromSeconds(10))
+        Assert.Equal("Z8Shukkers", result)
     End Sub
 End Class

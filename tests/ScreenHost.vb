@@ -3,7 +3,8 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Starts the example host's set-up with a new calibration file, shows its form and drives the
+''' Starts the example host's set-up with a new calibration file (changed by prepare, if given,
+''' before the device and screen are attached), shows its form and drives the
 ''' screen through its controls. Message boxes are answered with the queued answers ("OK", or "No"
 ''' where there is no OK, when none is queued) and their texts kept in Messages.
 ''' </summary>
@@ -18,11 +19,12 @@ Public Class ScreenHost
     Private ReadOnly m_Answers As New Queue(Of String)
     Private ReadOnly m_Timer As New Timer With {.Interval = 10}
 
-    Public Sub New(Optional existingFile As String = Nothing)
+    Public Sub New(Optional existingFile As String = Nothing, Optional prepare As Action(Of CSetupCalibration) = Nothing)
         File = If(existingFile, IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".xml"))
         AddHandler m_Timer.Tick, AddressOf AnswerMessageBoxes
         m_Timer.Start()
         Calib = HOCExample.ExampleHost.CreateCalibration(File)
+        prepare?.Invoke(Calib)
         Screen = HOCExample.ExampleHost.CreateScreen(HOCExample.ExampleHost.CreateDevice(Calib), Calib)
         Form = HOCExample.ExampleHost.CreateForm(Screen, Calib, File)
         Form.Show()

@@ -24,6 +24,36 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
+    Public Sub DeviceAndArrayListsFollowTheInstrumentHeadTypes()
+        For Each headTypes In {"HVH, LVH", "HVH"}
+            Dim prepare = Sub(calib As CSetupCalibration)
+                              calib.DeckArrangement.SetInstrumentAttribute(HOCExample.ExampleHost.INSTRUMENT, "HeadTypes", headTypes)
+                              CType(calib.HeadSetupCalib, CHeadSetupCalib).AddHeadElement(NewHeadElement("PosPressure", "PressStation", 0, 0, 0))
+                          End Sub
+            Using host As New ScreenHost(prepare:=prepare)
+                Dim devices = host.Find(Of ListBox)("_lstChoices_0").Items.Cast(Of String).ToList()
+                Dim arrays = host.Find(Of ListBox)("_lstChoices_1").Items.Cast(Of String).ToList()
+                Assert.Contains("MainArray:HVH-96 Disposable Tips", arrays)
+                Assert.Equal(headTypes.Contains("LV"), arrays.Contains("MainArray:LVH-96 Disposable Tips"))
+                Assert.Equal(headTypes.Contains("LV"), devices.Contains("PosPressure:PressStation"))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AScreenWithoutAMainArrayOpensWithoutTheArrayHeadTypes()
+        Using host As New ScreenHost(prepare:=Sub(calib) calib.MainArraySetupCalib = Nothing)
+            Assert.Equal({"Unknown"}, host.Find(Of ComboBox)("cmbTeachHead").Items.Cast(Of String))
+            Assert.Equal(28, host.Find(Of ListBox)("lstAvailPointSeqs").Items.Count)
+            Assert.Contains("MainArray is missing. Please check your configuration.", host.Messages)
+            host.SelectTab(4)
+            host.SetText("txtPointSeqDesc", "Mine")
+            host.Click("cmdAddPointSeq")
+            Assert.Equal("Mine", host.Find(Of ListBox)("lstAvailPointSeqs").SelectedItem)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReferenceLocationChangesAreConfirmedRecordedAndChecked()
         Using host As New ScreenHost
             host.Answer("Yes")
@@ -159,6 +189,11 @@ Public Class ScreenTests
             Assert.Equal(0, points.SelectedIndex)
             Assert.Equal(7.0F, host.Calib.GetPointSequenceByName("Mine").GetChoreographPoint(0).Speed)
             host.Click("cmdDown")
+            Assert.Equal(7.0F, host.Calib.GetPointSequenceByName("Mine").GetChoreographPoint(1).Speed)
+            points.SelectedIndex = -1
+            host.Click("cmdUp")
+            host.Click("cmdDown")
+            host.Click("cmdDeletePoint")
             Assert.Equal(7.0F, host.Calib.GetPointSequenceByName("Mine").GetChoreographPoint(1).Speed)
             host.Click("cmdDeletePoint")
             host.Click("cmdDeletePoint")
