@@ -28,7 +28,7 @@ Public Class ScreenTests
         For Each headTypes In {"HVH, LVH", "HVH"}
             Dim prepare = Sub(calib As CSetupCalibration)
                               calib.DeckArrangement.SetInstrumentAttribute(HOCExample.ExampleHost.INSTRUMENT, "HeadTypes", headTypes)
-                              CType(calib.HeadSetupCalib, CHeadSetupCalib).AddHeadElement(NewHeadElement("PosPressure", "PressStation", 0, 0, 0))
+                              Heads(calib).AddHeadElement(NewHeadElement("PosPressure", "PressStation", 0, 0, 0))
                           End Sub
             Using host As New ScreenHost(prepare:=prepare)
                 Dim devices = host.Find(Of ListBox)("_lstChoices_0").Items.Cast(Of String).ToList()
