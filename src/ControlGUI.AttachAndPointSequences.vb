@@ -2,13 +2,7 @@ Imports Microsoft.VisualBasic.Compatibility.VB6
 Imports MileVia.Shared.DCCInterfaces
 Imports MileVia.Shared.GeneralInterfaces
 Imports MileVia.Maestro.SysController.SysControllerInterfaces
-Imports MileVia.Maestro.Gantry.GantryDCC
-Imports MileVia.Maestro.MainArrayDCC.MainArrayDCC
-Imports MileVia.Maestro.Z8DCC
-Imports MileVia.Maestro.MaestroInterfaces.MaestroInterfaces
-Imports MileVia.Maestro.GripperDCC.GripperDCC
 Imports MileVia.Maestro.JogGantryControl
-Imports MileVia.Maestro.DeckArrangement.DeckArrangement
 Imports MileVia.Maestro.DeckLayoutUI
 
 Partial Public Class ControlGUI

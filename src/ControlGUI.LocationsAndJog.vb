@@ -1,7 +1,6 @@
 Imports MileVia.Maestro.DCC.GantryDCC
 Imports MileVia.Shared.DCCInterfaces
 Imports MileVia.Maestro.DeckArrangement
-Imports MileVia.Maestro.SysController.SysControllerInterface
 Imports MileVia.Maestro.JogGantryControl
 Imports MileVia.Maestro.DeckLayoutUI
 

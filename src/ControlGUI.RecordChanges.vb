@@ -3,8 +3,6 @@ Option Explicit On
 
 Imports System.Math
 Imports Microsoft.VisualBasic.Compatibility.VB6
-Imports MileVia.Maestro.Lanmetor.SystemController
-Imports MileVia.Maestro.DCC.CommonInterfaces
 
 Partial Public Class ControlGUI
     Inherits System.Windows.Forms.UserControl

@@ -5,10 +5,7 @@ Imports VB = Microsoft.VisualBasic
 Imports System.Runtime.CompilerServices
 Imports MileVia.Shared.GeneralInterfaces
 Imports MileVia.Shared.DCCInterfaces
-Imports MileVia.Maestro.Events
 Imports MileVia.Maestro.MaestroInterfaces
-Imports MileVia.Maestro.SystemController
-Imports MileVia.Maestro.SysCntrlInterfaces
 
 Partial Public Class ControlGUI
     Inherits System.Windows.Forms.UserControl

@@ -1,15 +1,10 @@
 Option Strict Off
 Option Explicit On
 
-Imports MileVia.Maestro.Shared
 Imports MileVia.Shared.GeneralInterfaces
 Imports MileVia.Shared.DCCInterfaces
-Imports CaliperTrace.Trace
 Imports MileVia.Maestro.DCC
-Imports MileVia.Maestro.DCC.CommonDataDefinitions
-Imports MileVia.Maestro.SysController.MHOCFileManagement
 Imports MileVia.Maestro.JogGantryControl
-Imports MileVia.Maestro.DeckArrangement.DeckLayout
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class ControlGUI
