@@ -170,7 +170,7 @@ Public Class CPointSequence
         End If
 
         'Return the requested point
-        GetChoreographPoint = CType(m_colChoreographPoints.Item(nIndex), CPointSequencePoint)
+        GetChoreographPoint = m_colChoreographPoints.Item(nIndex)
 
     End Function
     ''' <summary>

@@ -140,9 +140,9 @@ Partial Public Class ControlGUI
 
         m_DeckSetupCalib = CType(m_SetupCalib.DeckSetupCalib, CDeckSetupCalib)
         m_HeadSetupCalib = CType(m_SetupCalib.HeadSetupCalib, CHeadSetupCalib)
-        m_GantrySetupCalib = CType(m_SetupCalib.GantrySetupCalib, DCC.GantryDCC.CSetupCalibration)
-        m_MainArraySetupCalib = CType(m_SetupCalib.MainArraySetupCalib, DCC.MainArrayDCC.CSetupCalibration)
-        m_Z8SetupCalib = CType(m_SetupCalib.Z8SetupCalib, DCC.Z8DCC.CSetupCalibration)
+        m_GantrySetupCalib = m_SetupCalib.GantrySetupCalib
+        m_MainArraySetupCalib = m_SetupCalib.MainArraySetupCalib
+        m_Z8SetupCalib = m_SetupCalib.Z8SetupCalib
 
         ' Absolute positions are set before CreateCopy, so the snapshot holds them.
         SetAbsolutePositions()
@@ -172,7 +172,7 @@ Partial Public Class ControlGUI
         End If
 
 
-        m_ActDeckElement = CType(m_DeckSetupCalib.DeckElementForLocation(m_DeckSetupCalib.ReferenceLoc), CDeckElement)
+        m_ActDeckElement = m_DeckSetupCalib.DeckElementForLocation(m_DeckSetupCalib.ReferenceLoc)
         Call AddLocation(0, (m_DeckSetupCalib.ReferenceLoc), False)
         Call EstablishDeviceAndArrayListToTeach()
         If m_MainArraySetupCalib IsNot Nothing Then

@@ -120,7 +120,6 @@ Partial Public Class ControlGUI
     End Sub
 
     Private Sub RecordSpeed()
-        Dim TeachPoint As CTeachPoint
         Dim PtSeq As CPointSequence
         Dim Point As CPointSequencePoint
         If lstPoints.SelectedIndex >= 0 Then
@@ -136,12 +135,9 @@ Partial Public Class ControlGUI
     End Sub
 
     Private Sub RecordChanges(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs, ByVal okToUpdate As Boolean)
-        Dim s As String
         Dim TeachPt As CTeachPoint
         Dim X As Short
         Dim lastSelectedIndex As Short
-        Dim ParameterValue As Single
-        Dim arrayOffsetChanged As Boolean
         X = cmdRecord.GetIndex(eventSender)
         If Not IsNumeric(txtX.Item(X).Text) _
         Or Not IsNumeric(txtY.Item(X).Text) _
@@ -250,7 +246,7 @@ Partial Public Class ControlGUI
     End Sub
 
     Private Function GetHeadElement(ByRef Name As String) As CHeadElement
-        Dim elmHB, elmHT As CHeadElement
+        Dim elmHB As CHeadElement
         Dim hbState As String
         GetHeadElement = Nothing
         For Each elmHB In m_HeadSetupCalib.HeadElementsCol
