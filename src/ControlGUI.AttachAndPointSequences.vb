@@ -173,7 +173,7 @@ Partial Public Class ControlGUI
 
 
         m_ActDeckElement = m_DeckSetupCalib.DeckElementForLocation(m_DeckSetupCalib.ReferenceLoc)
-        Call AddLocation(0, (m_DeckSetupCalib.ReferenceLoc), False)
+        Call AddLocation(TAB_REF_LOC, (m_DeckSetupCalib.ReferenceLoc), False)
         Call EstablishDeviceAndArrayListToTeach()
         If m_MainArraySetupCalib IsNot Nothing Then
             cmbTeachHead.Items.Add(HDTYPSTR_HVH)

@@ -81,7 +81,7 @@ Partial Public Class ControlGUI
             Exit Sub
         End If
 
-        ControlJogScreen(0)
+        ControlJogScreen(TAB_REF_LOC)
     End Sub
 
 

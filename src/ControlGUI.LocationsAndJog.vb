@@ -28,7 +28,7 @@ Partial Public Class ControlGUI
         ' changes m_ActDeckElement.
         m_ActDeckElement = m_DeckSetupCalib.DeckElementForLocation(strLoc) 'Last locaiton selected
 
-        If index = 0 Then 'reference location
+        If index = TAB_REF_LOC Then 'reference location
             'Make sure that the location selected is ok for the instrument selected
             'set the output variables
 
@@ -88,7 +88,7 @@ Partial Public Class ControlGUI
                     RecordChanges(cmdRecord(0), New System.EventArgs, okToUpdate)
                 End If
             End If
-        ElseIf index = 1 Then 'Through Deck location
+        ElseIf index = TAB_DECK_LOCS Then 'Through Deck location
 
             'If strLoc is Reference Location
             '   inform the user that the special locaitons are taught as offsets to the RL
@@ -160,10 +160,10 @@ Partial Public Class ControlGUI
                 cmbDeckPushDir(1).SelectedIndex = m_ActDeckElement.PushDirection
                 FillSpecialLocationChoices(strLoc)
             End If
-        ElseIf index = 2 Then 'Limit Min
+        ElseIf index = TAB_DEVICES Then
             'highlight the correct location on the map
             ucLayout.Item(2).HighlightLocation(m_DeckSetupCalib.ReferenceLoc)
-        ElseIf index = 3 Then 'Limit Max
+        ElseIf index = TAB_ARRAYS Then
             'highlight the correct location on the map
             ucLayout.Item(3).HighlightLocation(m_DeckSetupCalib.ReferenceLoc)
         End If
@@ -277,26 +277,26 @@ ErrorHandler:
         Dim iResult As MsgBoxResult
 
         Select Case m_TabIndex
-            Case 0 ' ReferenceLoc
+            Case TAB_REF_LOC ' ReferenceLoc
                 ' Capturing on tab 0 moves the origin that every other taught location is relative
                 ' to, so the operator must confirm first.
                 iResult = MsgBox("*** CAUTION *** You are about to Capture changes to the Reference Location. Do you want to proceed?", MsgBoxStyle.YesNo, POPUP_TITLE)
                 If iResult = MsgBoxResult.No Then
                     Exit Sub
                 End If
-            Case 2 ' Teaching a through deck
+            Case TAB_DEVICES ' Teaching a through deck
                 ' A capture on tabs 2 to 4 is ignored until something is selected in that tab's
                 ' list. Tab 1 has no such check.
                 If lstChoices(0).SelectedIndex < 0 Then
                     MsgBox("Please select a device to teach.", MsgBoxStyle.OkOnly, POPUP_TITLE)
                     Exit Sub
                 End If
-            Case 3 ' Teaching based on an array
+            Case TAB_ARRAYS ' Teaching based on an array
                 If lstChoices(1).SelectedIndex < 0 Then
                     MsgBox("Please select an array to teach.", MsgBoxStyle.OkOnly, POPUP_TITLE)
                     Exit Sub
                 End If
-            Case 4 ' Teaching a Pointseq
+            Case TAB_PT_SEQS ' Teaching a Pointseq
                 If Me.lstAvailPointSeqs.SelectedIndex < 0 Then
                     MsgBox("Please select a point sequence to teach.", MsgBoxStyle.OkOnly, POPUP_TITLE)
                     Exit Sub
@@ -305,7 +305,7 @@ ErrorHandler:
         ' Tab 5 records axis limits. Every other tab writes the captured values into the text
         ' boxes at its own tab index, then runs the same path as pressing that tab's Record
         ' button. The text box and button arrays therefore need an entry for each of tabs 0 to 4.
-        If m_TabIndex = 5 Then ' Recording a limit
+        If m_TabIndex = TAB_XYZ_LIMITS Then ' Recording a limit
             RecordSelectedLimit(CStr(eventArgs.sngX), CStr(eventArgs.sngY), CStr(eventArgs.sngZ))
         Else ' Recording a new location
             'Fills in the appropriate XYZ values for this teach screen
@@ -595,7 +595,7 @@ ErrorHandler:
         'valid location so get the locaiton reference object
         m_ActDeckElement = m_DeckSetupCalib.DeckElementForLocation(m_DeckSetupCalib.ReferenceLoc)
         'call add locaiton to draw the info onto the tb
-        AddLocation(0, m_DeckSetupCalib.ReferenceLoc, False)
+        AddLocation(TAB_REF_LOC, m_DeckSetupCalib.ReferenceLoc, False)
 
 
         'Got info on head,instrument and array device to teach

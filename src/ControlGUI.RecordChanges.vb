@@ -154,7 +154,7 @@ Partial Public Class ControlGUI
         ' relative and absolute values are equal. The other indexes are 1 deck location, 2 device,
         ' 3 array and 4 point sequence, and they are recorded relative to the reference teach
         ' point.
-        If X = 0 Then 'The Deck Location
+        If X = TAB_REF_LOC Then 'The Deck Location
             RecordX(X, 0)
             RecordY(X, 0)
             RecordZ(X, 0)
@@ -177,7 +177,7 @@ Partial Public Class ControlGUI
             If Not IsNumeric(txtSpeed.Text) Then
                 MsgBox("Speed is not numeric. Please adjust accordingly.", MsgBoxStyle.OKOnly, POPUP_TITLE)
             Else
-                If X = 2 Then
+                If X = TAB_DEVICES Then
                     ' Nothing is recorded until a device is selected. The message differs when the
                     ' list is empty.
                     If lstChoices.Item(0).SelectedIndex < 0 Then
@@ -188,7 +188,7 @@ Partial Public Class ControlGUI
                         End If
                         Exit Sub
                     End If
-                ElseIf X = 3 Then
+                ElseIf X = TAB_ARRAYS Then
                     ' Nothing is recorded until an array is selected. The message differs when the
                     ' list is empty.
                     If lstChoices.Item(1).SelectedIndex < 0 Then
@@ -210,7 +210,7 @@ Partial Public Class ControlGUI
                 RecordZ(X, CSng(TeachPt.ZaxisRel))
 
 
-                If X = 4 Then
+                If X = TAB_PT_SEQS Then
                     If lstPoints.Items.Count > 0 Then
                         RecordSpeed()
                         ' RefreshPoints rebuilds the list and drops the selection, so the index is
@@ -221,13 +221,13 @@ Partial Public Class ControlGUI
                     End If
                 End If
                 If okToUpdate = True Then
-                    If X = 1 Then
+                    If X = TAB_DECK_LOCS Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Deck location offsets changed."))
-                    ElseIf X = 2 Then
+                    ElseIf X = TAB_DEVICES Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Device offsets changed."))
-                    ElseIf X = 3 Then
+                    ElseIf X = TAB_ARRAYS Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Array offsets changed."))
-                    ElseIf X = 4 Then
+                    ElseIf X = TAB_PT_SEQS Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Point Sequence offsets changed."))
                     End If
 
@@ -273,10 +273,10 @@ Partial Public Class ControlGUI
         instrument = String.Empty
         baseLine = String.Empty
         hbState = String.Empty
-        If index = 0 Then
+        If index = TAB_REF_LOC Then
             m_ActDeckElement.TeachPoint.XaxisRel = ParameterValue
             m_ActDeckElement.TeachPoint.Xaxis = ParameterValue
-        ElseIf index = 1 Then
+        ElseIf index = TAB_DECK_LOCS Then
             arrayName = m_ActDeckElement.Designation
             m_SetupCalib.DeckArrangement.GetTeachInformationForInstrumentLocation(SCICLONE_INSTRUMENT, arrayName, instrument, baseLine)
             hbState = instrument
@@ -298,10 +298,10 @@ Partial Public Class ControlGUI
             ' XaxisRel of 5 and a reference XaxisRel of 20 stores Xaxis 95 and XaxisRel 75.
             m_ActDeckElement.TeachPoint.XaxisRel = ParameterValue - sngValueRefLoc
             m_ActDeckElement.TeachPoint.Xaxis = ParameterValue
-        ElseIf index <= 3 Then
+        ElseIf index <= TAB_ARRAYS Then
             m_ActHeadElement.TeachPoint.XaxisRel = ParameterValue - sngValueRefLoc
             m_ActHeadElement.TeachPoint.Xaxis = ParameterValue
-        ElseIf index = 4 Then
+        ElseIf index = TAB_PT_SEQS Then
             If lstPoints.SelectedIndex >= 0 Then
                 ptSeq = m_SetupCalib.PointSequences.GetChoreograph(txtPointSeqDesc.Text, enumTypeChoreograph.eChoreographApproach)
                 pt = ptSeq.GetChoreographPoint(lstPoints.SelectedIndex)
@@ -327,10 +327,10 @@ Partial Public Class ControlGUI
         instrument = String.Empty
         baseLine = String.Empty
         hbState = String.Empty
-        If index = 0 Then
+        If index = TAB_REF_LOC Then
             m_ActDeckElement.TeachPoint.YaxisRel = ParameterValue
             m_ActDeckElement.TeachPoint.Yaxis = ParameterValue
-        ElseIf index = 1 Then
+        ElseIf index = TAB_DECK_LOCS Then
             arrayName = m_ActDeckElement.Designation
             m_SetupCalib.DeckArrangement.GetTeachInformationForInstrumentLocation(SCICLONE_INSTRUMENT, arrayName, instrument, baseLine)
             hbState = instrument
@@ -347,10 +347,10 @@ Partial Public Class ControlGUI
             End If
             m_ActDeckElement.TeachPoint.YaxisRel = ParameterValue - sngValueRefLoc
             m_ActDeckElement.TeachPoint.Yaxis = ParameterValue
-        ElseIf index <= 3 Then
+        ElseIf index <= TAB_ARRAYS Then
             m_ActHeadElement.TeachPoint.YaxisRel = ParameterValue - sngValueRefLoc
             m_ActHeadElement.TeachPoint.Yaxis = ParameterValue
-        ElseIf index = 4 Then
+        ElseIf index = TAB_PT_SEQS Then
             If lstPoints.SelectedIndex >= 0 Then
                 ptSeq = m_SetupCalib.PointSequences.GetChoreograph(txtPointSeqDesc.Text, enumTypeChoreograph.eChoreographApproach)
                 pt = ptSeq.GetChoreographPoint(lstPoints.SelectedIndex)
@@ -373,10 +373,10 @@ Partial Public Class ControlGUI
         instrument = String.Empty
         baseLine = String.Empty
         hbState = String.Empty
-        If index = 0 Then
+        If index = TAB_REF_LOC Then
             m_ActDeckElement.TeachPoint.ZaxisRel = ParameterValue
             m_ActDeckElement.TeachPoint.Zaxis = ParameterValue
-        ElseIf index = 1 Then
+        ElseIf index = TAB_DECK_LOCS Then
             arrayName = m_ActDeckElement.Designation
             m_SetupCalib.DeckArrangement.GetTeachInformationForInstrumentLocation(SCICLONE_INSTRUMENT, arrayName, instrument, baseLine)
             hbState = instrument
@@ -393,10 +393,10 @@ Partial Public Class ControlGUI
             End If
             m_ActDeckElement.TeachPoint.ZaxisRel = ParameterValue - sngValueRefLoc
             m_ActDeckElement.TeachPoint.Zaxis = ParameterValue
-        ElseIf index <= 3 Then
+        ElseIf index <= TAB_ARRAYS Then
             m_ActHeadElement.TeachPoint.ZaxisRel = ParameterValue - sngValueRefLoc
             m_ActHeadElement.TeachPoint.Zaxis = ParameterValue
-        ElseIf index = 4 Then
+        ElseIf index = TAB_PT_SEQS Then
             If lstPoints.SelectedIndex >= 0 Then
                 ptSeq = m_SetupCalib.PointSequences.GetChoreograph(txtPointSeqDesc.Text, enumTypeChoreograph.eChoreographApproach)
                 pt = ptSeq.GetChoreographPoint(lstPoints.SelectedIndex)
@@ -414,14 +414,14 @@ Partial Public Class ControlGUI
         ' while Jog is connected.
         If m_MyDevice.OperationalMode = MileVia.Shared.DCCInterfaces.enumOperationalMode.OperationalModeSimulated Then
             ' Index 5 is the limits tab, which has no taught-position button.
-            If index <> 5 Then cmdTaughtPos.Item(index).Enabled = True
+            If index <> TAB_XYZ_LIMITS Then cmdTaughtPos.Item(index).Enabled = True
             Jog.Enabled = True
         Else
             If Jog.IsConnected = True Then
-                If index <> 5 Then cmdTaughtPos.Item(index).Enabled = True
+                If index <> TAB_XYZ_LIMITS Then cmdTaughtPos.Item(index).Enabled = True
                 Jog.Enabled = True
             Else
-                If index <> 5 Then cmdTaughtPos.Item(index).Enabled = False
+                If index <> TAB_XYZ_LIMITS Then cmdTaughtPos.Item(index).Enabled = False
                 Jog.Enabled = False
             End If
         End If
@@ -530,12 +530,12 @@ Partial Public Class ControlGUI
         m_TabIndex = e.TabPageIndex
         ' Tabs 0, 2 and 3 work from the reference location. Tabs 2 and 3 also pick head element 0
         ' or 1.
-        If ((m_TabIndex = 0) Or (m_TabIndex = 2) Or (m_TabIndex = 3)) Then
+        If ((m_TabIndex = TAB_REF_LOC) Or (m_TabIndex = TAB_DEVICES) Or (m_TabIndex = TAB_ARRAYS)) Then
             AddLocation(m_TabIndex, m_DeckSetupCalib.ReferenceLoc, False)
-            If ((m_TabIndex = 2) Or (m_TabIndex = 3)) Then
-                SetActiveHeadElement(m_TabIndex - 2)
+            If ((m_TabIndex = TAB_DEVICES) Or (m_TabIndex = TAB_ARRAYS)) Then
+                SetActiveHeadElement(m_TabIndex - TAB_DEVICES)
             End If
-        ElseIf m_TabIndex = 1 Then
+        ElseIf m_TabIndex = TAB_DECK_LOCS Then
             ' On the first visit the deck tab opens on A1, or on A2 when A1 is the reference
             ' location.
             If m_LastDeckLocation = "" Then
@@ -545,7 +545,7 @@ Partial Public Class ControlGUI
                 End If
             End If
             AddLocation(m_TabIndex, m_LastDeckLocation, False)
-        ElseIf m_TabIndex = 5 Then
+        ElseIf m_TabIndex = TAB_XYZ_LIMITS Then
             txtXMax.Text = CStr(m_GantrySetupCalib.XAxisCalib.MaxAbsoluteInMM)
             txtXMin.Text = CStr(m_GantrySetupCalib.XAxisCalib.MinAbsoluteInMM)
             txtYMax.Text = CStr(m_GantrySetupCalib.YAxisCalib.MaxAbsoluteInMM)
