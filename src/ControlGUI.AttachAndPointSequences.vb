@@ -30,34 +30,34 @@ Partial Public Class ControlGUI
             ' The value is rounded to 2 decimals and stored, then written back so the box shows
             ' what was stored. For example, "123.456" becomes 123.46. Text that cannot convert to
             ' Single throws InvalidCastException. If no option is checked, nothing is recorded.
-            m_GantrySetupCalib.XAxisCalib.MaxAbsoluteInMM = CType(System.Math.Round(CType(txtXMax.Text, Single), 2), Single)
+            m_GantrySetupCalib.XAxisCalib.MaxAbsoluteInMM = CType(System.Math.Round(CType(txtXMax.Text, Single), DEFAULT_DECIMALS), Single)
             txtXMax.Text = CStr(m_GantrySetupCalib.XAxisCalib.MaxAbsoluteInMM)
             ' Only the flagged axis is set; the zeros passed for the other axes go with False
             ' flags.
             extGantryMover.SetPositionMaxXYZ(CType(txtXMax.Text, Single), 0, 0, True, False, False)
             RaiseEvent ChangesToHOC(Me, New ControlGUI.ChangesToHOCEventArgs("X Axis Max Limit Changed"))
         ElseIf optXMin.Checked Then
-            m_GantrySetupCalib.XAxisCalib.MinAbsoluteInMM = CType(System.Math.Round(CType(txtXMin.Text, Single), 2), Single)
+            m_GantrySetupCalib.XAxisCalib.MinAbsoluteInMM = CType(System.Math.Round(CType(txtXMin.Text, Single), DEFAULT_DECIMALS), Single)
             txtXMin.Text = CStr(m_GantrySetupCalib.XAxisCalib.MinAbsoluteInMM)
             extGantryMover.SetPositionMinXYZ(CType(txtXMin.Text, Single), 0, 0, True, False, False)
             RaiseEvent ChangesToHOC(Me, New ControlGUI.ChangesToHOCEventArgs("X Axis Min Limit Changed"))
         ElseIf optYMax.Checked Then
-            m_GantrySetupCalib.YAxisCalib.MaxAbsoluteInMM = CType(System.Math.Round(CType(txtYMax.Text, Single), 2), Single)
+            m_GantrySetupCalib.YAxisCalib.MaxAbsoluteInMM = CType(System.Math.Round(CType(txtYMax.Text, Single), DEFAULT_DECIMALS), Single)
             txtYMax.Text = CStr(m_GantrySetupCalib.YAxisCalib.MaxAbsoluteInMM)
             extGantryMover.SetPositionMaxXYZ(0, CType(txtYMax.Text, Single), 0, False, True, False)
             RaiseEvent ChangesToHOC(Me, New ControlGUI.ChangesToHOCEventArgs("Y Axis Max Limit Changed"))
         ElseIf optYMin.Checked Then
-            m_GantrySetupCalib.YAxisCalib.MinAbsoluteInMM = CType(System.Math.Round(CType(txtYMin.Text, Single), 2), Single)
+            m_GantrySetupCalib.YAxisCalib.MinAbsoluteInMM = CType(System.Math.Round(CType(txtYMin.Text, Single), DEFAULT_DECIMALS), Single)
             txtYMin.Text = CStr(m_GantrySetupCalib.YAxisCalib.MinAbsoluteInMM)
             extGantryMover.SetPositionMinXYZ(0, CType(txtYMin.Text, Single), 0, False, True, False)
             RaiseEvent ChangesToHOC(Me, New ControlGUI.ChangesToHOCEventArgs("Y Axis Min Limit Changed"))
         ElseIf optZMax.Checked Then
-            m_GantrySetupCalib.ZAxisCalib.MaxAbsoluteInMM = CType(System.Math.Round(CType(txtZMax.Text, Single), 2), Single)
+            m_GantrySetupCalib.ZAxisCalib.MaxAbsoluteInMM = CType(System.Math.Round(CType(txtZMax.Text, Single), DEFAULT_DECIMALS), Single)
             txtZMax.Text = CStr(m_GantrySetupCalib.ZAxisCalib.MaxAbsoluteInMM)
             extGantryMover.SetPositionMaxXYZ(0, 0, CType(txtZMax.Text, Single), False, False, True)
             RaiseEvent ChangesToHOC(Me, New ControlGUI.ChangesToHOCEventArgs("Z Axis Max Limit Changed"))
         ElseIf optZMin.Checked Then
-            m_GantrySetupCalib.ZAxisCalib.MinAbsoluteInMM = CType(System.Math.Round(CType(txtZMin.Text, Single), 2), Single)
+            m_GantrySetupCalib.ZAxisCalib.MinAbsoluteInMM = CType(System.Math.Round(CType(txtZMin.Text, Single), DEFAULT_DECIMALS), Single)
             txtZMin.Text = CStr(m_GantrySetupCalib.ZAxisCalib.MinAbsoluteInMM)
             extGantryMover.SetPositionMinXYZ(0, 0, CType(txtZMin.Text, Single), False, False, True)
             RaiseEvent ChangesToHOC(Me, New ControlGUI.ChangesToHOCEventArgs("Z Axis Min Limit Changed"))
@@ -383,9 +383,9 @@ Partial Public Class ControlGUI
             ' The shown position is the head element's relative teach point plus the reference
             ' deck location's relative teach point, rounded to 2 decimals. For example, 10.123 +
             ' 5.5 gives 15.62. Choice list N fills control array slot N + 2.
-            txtX(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.XaxisRel + ActDeckPoint.XaxisRel, 2))
-            txtY(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.YaxisRel + ActDeckPoint.YaxisRel, 2))
-            txtZ(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.ZaxisRel + ActDeckPoint.ZaxisRel, 2))
+            txtX(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.XaxisRel + ActDeckPoint.XaxisRel, DEFAULT_DECIMALS))
+            txtY(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.YaxisRel + ActDeckPoint.YaxisRel, DEFAULT_DECIMALS))
+            txtZ(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.ZaxisRel + ActDeckPoint.ZaxisRel, DEFAULT_DECIMALS))
 
 
             ' The tip height controls appear only for disposable choices or Z-8 Lower choices.
@@ -394,7 +394,7 @@ Partial Public Class ControlGUI
                 FrameTeachTip(CShort(Index + 2)).Visible = True
                 txtTeachTip(CShort(Index + 2)).Visible = True
                 cmdTeachTip(CShort(Index + 2)).Visible = True
-                txtTeachTip(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachTipHeight, 2))
+                txtTeachTip(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachTipHeight, DEFAULT_DECIMALS))
             Else
                 FrameTeachTip(CShort(Index + 2)).Visible = False
                 txtTeachTip(CShort(Index + 2)).Visible = False

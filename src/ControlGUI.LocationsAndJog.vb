@@ -66,9 +66,9 @@ Partial Public Class ControlGUI
                     ' The reference location's Rel values are its own position, so they are shown
                     ' without adding anything.
                     If strLoc = m_DeckSetupCalib.ReferenceLoc Then
-                        txtX(0).Text = Math.Round(m_ActDeckElement.TeachPoint.XaxisRel, 2)
-                        txtY(0).Text = Math.Round(m_ActDeckElement.TeachPoint.YaxisRel, 2)
-                        txtZ(0).Text = Math.Round(m_ActDeckElement.TeachPoint.ZaxisRel, 2)
+                        txtX(0).Text = Math.Round(m_ActDeckElement.TeachPoint.XaxisRel, DEFAULT_DECIMALS)
+                        txtY(0).Text = Math.Round(m_ActDeckElement.TeachPoint.YaxisRel, DEFAULT_DECIMALS)
+                        txtZ(0).Text = Math.Round(m_ActDeckElement.TeachPoint.ZaxisRel, DEFAULT_DECIMALS)
 
                     Else
                         objTPOfDeck = GetDeckTeachPoint(m_DeckSetupCalib.ReferenceLoc)
@@ -76,9 +76,9 @@ Partial Public Class ControlGUI
                         ' offset plus the current reference's absolute position. Example: XaxisRel
                         ' 25 with a reference XaxisRel of 100 displays 125. Values are rounded to
                         ' 2 decimals for display only.
-                        txtX(0).Text = Math.Round(m_ActDeckElement.TeachPoint.XaxisRel + objTPOfDeck.XaxisRel, 2)
-                        txtY(0).Text = Math.Round(m_ActDeckElement.TeachPoint.YaxisRel + objTPOfDeck.YaxisRel, 2)
-                        txtZ(0).Text = Math.Round(m_ActDeckElement.TeachPoint.ZaxisRel + objTPOfDeck.ZaxisRel, 2)
+                        txtX(0).Text = Math.Round(m_ActDeckElement.TeachPoint.XaxisRel + objTPOfDeck.XaxisRel, DEFAULT_DECIMALS)
+                        txtY(0).Text = Math.Round(m_ActDeckElement.TeachPoint.YaxisRel + objTPOfDeck.YaxisRel, DEFAULT_DECIMALS)
+                        txtZ(0).Text = Math.Round(m_ActDeckElement.TeachPoint.ZaxisRel + objTPOfDeck.ZaxisRel, DEFAULT_DECIMALS)
                     End If
                     ' PushDirection is used directly as the combo box index, so it must fall
                     ' within the combo's item range.
@@ -153,9 +153,9 @@ Partial Public Class ControlGUI
                     ' A through-deck position is the element offset, plus the reference position,
                     ' plus the teaching device's own head offset. The device offset stays 0 for
                     ' MainArray locations. Example: 25 + 100 + 10 displays 135.
-                    txtX(1).Text = Math.Round(m_ActDeckElement.TeachPoint.XaxisRel + objTPOfDeck.XaxisRel + sngDevXAbs, 2)
-                    txtY(1).Text = Math.Round(m_ActDeckElement.TeachPoint.YaxisRel + objTPOfDeck.YaxisRel + sngDevYAbs, 2)
-                    txtZ(1).Text = Math.Round(m_ActDeckElement.TeachPoint.ZaxisRel + objTPOfDeck.ZaxisRel + sngDevZAbs, 2)
+                    txtX(1).Text = Math.Round(m_ActDeckElement.TeachPoint.XaxisRel + objTPOfDeck.XaxisRel + sngDevXAbs, DEFAULT_DECIMALS)
+                    txtY(1).Text = Math.Round(m_ActDeckElement.TeachPoint.YaxisRel + objTPOfDeck.YaxisRel + sngDevYAbs, DEFAULT_DECIMALS)
+                    txtZ(1).Text = Math.Round(m_ActDeckElement.TeachPoint.ZaxisRel + objTPOfDeck.ZaxisRel + sngDevZAbs, DEFAULT_DECIMALS)
                 End If
                 cmbDeckPushDir(1).SelectedIndex = m_ActDeckElement.PushDirection
                 FillSpecialLocationChoices(strLoc)
