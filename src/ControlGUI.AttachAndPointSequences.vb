@@ -383,23 +383,23 @@ Partial Public Class ControlGUI
             ' The shown position is the head element's relative teach point plus the reference
             ' deck location's relative teach point, rounded to 2 decimals. For example, 10.123 +
             ' 5.5 gives 15.62. Choice list N fills control array slot N + 2.
-            txtX(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.XaxisRel + ActDeckPoint.XaxisRel, DEFAULT_DECIMALS))
-            txtY(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.YaxisRel + ActDeckPoint.YaxisRel, DEFAULT_DECIMALS))
-            txtZ(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.ZaxisRel + ActDeckPoint.ZaxisRel, DEFAULT_DECIMALS))
+            txtX(CShort(Index + TAB_DEVICES)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.XaxisRel + ActDeckPoint.XaxisRel, DEFAULT_DECIMALS))
+            txtY(CShort(Index + TAB_DEVICES)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.YaxisRel + ActDeckPoint.YaxisRel, DEFAULT_DECIMALS))
+            txtZ(CShort(Index + TAB_DEVICES)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachPoint.ZaxisRel + ActDeckPoint.ZaxisRel, DEFAULT_DECIMALS))
 
 
             ' The tip height controls appear only for disposable choices or Z-8 Lower choices.
             ' When hidden, the tip box is set to 0.
             If InStr(SelChoice, "Disposable") > 0 Or (InStr(SelChoice, "Z-8") > 0 And InStr(SelChoice, "Lower") > 0) Then
-                FrameTeachTip(CShort(Index + 2)).Visible = True
-                txtTeachTip(CShort(Index + 2)).Visible = True
-                cmdTeachTip(CShort(Index + 2)).Visible = True
-                txtTeachTip(CShort(Index + 2)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachTipHeight, DEFAULT_DECIMALS))
+                FrameTeachTip(CShort(Index + TAB_DEVICES)).Visible = True
+                txtTeachTip(CShort(Index + TAB_DEVICES)).Visible = True
+                cmdTeachTip(CShort(Index + TAB_DEVICES)).Visible = True
+                txtTeachTip(CShort(Index + TAB_DEVICES)).Text = CStr(System.Math.Round(m_ActHeadElement.TeachTipHeight, DEFAULT_DECIMALS))
             Else
-                FrameTeachTip(CShort(Index + 2)).Visible = False
-                txtTeachTip(CShort(Index + 2)).Visible = False
-                cmdTeachTip(CShort(Index + 2)).Visible = False
-                txtTeachTip(CShort(Index + 2)).Text = CStr(0)
+                FrameTeachTip(CShort(Index + TAB_DEVICES)).Visible = False
+                txtTeachTip(CShort(Index + TAB_DEVICES)).Visible = False
+                cmdTeachTip(CShort(Index + TAB_DEVICES)).Visible = False
+                txtTeachTip(CShort(Index + TAB_DEVICES)).Text = CStr(0)
             End If
 
         End If
