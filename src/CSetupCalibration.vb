@@ -263,36 +263,36 @@ Public Class CSetupCalibration
         ePriDvs = ModUtilities.GetDCCEnum(objHeadElement.Designation)
         Select Case ePriDvs
             Case enumDCCs.eBox1PurgeStation
-                objHeadElement.TeachPoint.XaxisRel = -26.55    'These are fake values, but they ARE different
-                objHeadElement.TeachPoint.YaxisRel = -120.25
-                objHeadElement.TeachPoint.ZaxisRel = 18.98
+                objHeadElement.TeachPoint.XaxisRel = TEACH_L1BULKLOWER_X    'These are fake values, but they ARE different
+                objHeadElement.TeachPoint.YaxisRel = TEACH_L1BULKLOWER_Y
+                objHeadElement.TeachPoint.ZaxisRel = TEACH_L1BULKLOWER_Z
             Case enumDCCs.eBox1HighVacuumStation
-                objHeadElement.TeachPoint.XaxisRel = -2.7  'These are fake values, but they ARE different
-                objHeadElement.TeachPoint.YaxisRel = -104.3
-                objHeadElement.TeachPoint.ZaxisRel = 16.18
+                objHeadElement.TeachPoint.XaxisRel = TEACH_L2BULKLOWER_X  'These are fake values, but they ARE different
+                objHeadElement.TeachPoint.YaxisRel = TEACH_L2BULKLOWER_Y
+                objHeadElement.TeachPoint.ZaxisRel = TEACH_L2BULKLOWER_Z
             Case enumDCCs.eBox1DoubleHighVacuumStation
-                objHeadElement.TeachPoint.XaxisRel = -2.7  'These are fake values, but they ARE different
-                objHeadElement.TeachPoint.YaxisRel = -110.3
-                objHeadElement.TeachPoint.ZaxisRel = 22.18
+                objHeadElement.TeachPoint.XaxisRel = TEACH_L3BULKLOWER_X  'These are fake values, but they ARE different
+                objHeadElement.TeachPoint.YaxisRel = TEACH_L3BULKLOWER_Y
+                objHeadElement.TeachPoint.ZaxisRel = TEACH_L3BULKLOWER_Z
             Case enumDCCs.eBox1MagBeadStation
-                objHeadElement.TeachPoint.XaxisRel = -2.7  'These are fake values, but they ARE different
-                objHeadElement.TeachPoint.YaxisRel = -118.3
-                objHeadElement.TeachPoint.ZaxisRel = 22.18
+                objHeadElement.TeachPoint.XaxisRel = TEACH_L4BULKLOWER_X  'These are fake values, but they ARE different
+                objHeadElement.TeachPoint.YaxisRel = TEACH_L4BULKLOWER_Y
+                objHeadElement.TeachPoint.ZaxisRel = TEACH_L4BULKLOWER_Z
             Case enumDCCs.eBox2PurgeStation
-                objHeadElement.TeachPoint.XaxisRel = -2.7  'These are fake values, but they ARE different
-                objHeadElement.TeachPoint.YaxisRel = 170.25
-                objHeadElement.TeachPoint.ZaxisRel = 16.18
+                objHeadElement.TeachPoint.XaxisRel = TEACH_R1BULKLOWER_X  'These are fake values, but they ARE different
+                objHeadElement.TeachPoint.YaxisRel = TEACH_R1BULKLOWER_Y
+                objHeadElement.TeachPoint.ZaxisRel = TEACH_R1BULKLOWER_Z
 
             Case enumDCCs.eBox2HighVacuumStation
-                objHeadElement.TeachPoint.XaxisRel = -2.7  'These are fake values, but they ARE different
-                objHeadElement.TeachPoint.YaxisRel = 178.18
-                objHeadElement.TeachPoint.ZaxisRel = 16.18
+                objHeadElement.TeachPoint.XaxisRel = TEACH_R2BULKLOWER_X  'These are fake values, but they ARE different
+                objHeadElement.TeachPoint.YaxisRel = TEACH_R2BULKLOWER_Y
+                objHeadElement.TeachPoint.ZaxisRel = TEACH_R2BULKLOWER_Z
 
             Case enumDCCs.eRobot
                 If objHeadElement.State = "PressStation" Then
-                    objHeadElement.TeachPoint.XaxisRel = 50.75  'These are fake values, but they ARE different
-                    objHeadElement.TeachPoint.YaxisRel = -335.35
-                    objHeadElement.TeachPoint.ZaxisRel = 55.87
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_PRESSSTATION_X  'These are fake values, but they ARE different
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_PRESSSTATION_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_PRESSSTATION_Z
                 Else
                     'Need to exclude other values.
                     objHeadElement.TeachPoint.XaxisRel = 0    'These are fake values, but they ARE different
@@ -302,17 +302,17 @@ Public Class CSetupCalibration
 
             Case enumDCCs.eZ8
                 If objHeadElement.State = "Lower" Then
-                    objHeadElement.TeachPoint.XaxisRel = -21.55    'These are fake values, but they ARE different
-                    objHeadElement.TeachPoint.YaxisRel = -131.75
-                    objHeadElement.TeachPoint.ZaxisRel = 40.98
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_Z8LOWER_X    'These are fake values, but they ARE different
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_Z8LOWER_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_Z8LOWER_Z
                 ElseIf objHeadElement.State = "Raise" Then
-                    objHeadElement.TeachPoint.XaxisRel = -21.55  'These are fake values, but they ARE different
-                    objHeadElement.TeachPoint.YaxisRel = -132.75
-                    objHeadElement.TeachPoint.ZaxisRel = -29.02
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_Z8RAISE_X  'These are fake values, but they ARE different
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_Z8RAISE_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_Z8RAISE_Z
                 ElseIf objHeadElement.State = "Z8Shukker" Then
-                    objHeadElement.TeachPoint.XaxisRel = 79.45  'These are fake values, but they ARE different
-                    objHeadElement.TeachPoint.YaxisRel = 319.25
-                    objHeadElement.TeachPoint.ZaxisRel = 8.48
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_Z8SHUKKER_X  'These are fake values, but they ARE different
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_Z8SHUKKER_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_Z8SHUKKER_Z
                 Else
                     'Need to exclude other values.
                     objHeadElement.TeachPoint.XaxisRel = 0    'These are fake values, but they ARE different
@@ -322,24 +322,24 @@ Public Class CSetupCalibration
 
             Case enumDCCs.eGripper1
                 If objHeadElement.State = "Center" Then
-                    objHeadElement.TeachPoint.XaxisRel = -24.55  'This is Description CENTER
-                    objHeadElement.TeachPoint.YaxisRel = -96.3
-                    objHeadElement.TeachPoint.ZaxisRel = -1.52
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_LGRIPPERCENTER_X  'This is Description CENTER
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_LGRIPPERCENTER_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_LGRIPPERCENTER_Z
                 ElseIf objHeadElement.State = "Lower" Then
-                    objHeadElement.TeachPoint.XaxisRel = -24.55  'This is Description LOWER
-                    objHeadElement.TeachPoint.YaxisRel = -96.3
-                    objHeadElement.TeachPoint.ZaxisRel = 49.48
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_LGRIPPERLOWER_X  'This is Description LOWER
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_LGRIPPERLOWER_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_LGRIPPERLOWER_Z
                 End If
 
             Case enumDCCs.eGripper2
                 If objHeadElement.State = "Center" Then
-                    objHeadElement.TeachPoint.XaxisRel = -24.55  'This is Description CENTER
-                    objHeadElement.TeachPoint.YaxisRel = 114.25
-                    objHeadElement.TeachPoint.ZaxisRel = -1.52
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_RGRIPPERCENTER_X  'This is Description CENTER
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_RGRIPPERCENTER_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_RGRIPPERCENTER_Z
                 ElseIf objHeadElement.State = "Lower" Then
-                    objHeadElement.TeachPoint.XaxisRel = -24.55  'This is Description LOWER
-                    objHeadElement.TeachPoint.YaxisRel = 114.25
-                    objHeadElement.TeachPoint.ZaxisRel = 49.48
+                    objHeadElement.TeachPoint.XaxisRel = TEACH_RGRIPPERLOWER_X  'This is Description LOWER
+                    objHeadElement.TeachPoint.YaxisRel = TEACH_RGRIPPERLOWER_Y
+                    objHeadElement.TeachPoint.ZaxisRel = TEACH_RGRIPPERLOWER_Z
                 End If
 
             Case Else
