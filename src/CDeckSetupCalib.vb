@@ -484,7 +484,7 @@ ErrorHandler:
         Dim intb As Short
 
         ' CShort(True) is -1 in VB, and Load turns any nonzero value back into True.
-        aPersistObject.SaveIntegerField("ScPS", CShort(m_blnPressStationPresent))
+        aPersistObject.SaveIntegerField(TAG_PRESS_STATION, CShort(m_blnPressStationPresent))
         aPersistObject.BeginObjectSave(TAG_DECKSETUPCALIB)
         aPersistObject.SaveStringField(TAG_REFERENCELOC, m_ReferenceLoc)
         aPersistObject.SaveIntegerField(TAG_TEACHINGHEADTYPE, m_intTHeadTyp)
@@ -509,7 +509,7 @@ ErrorHandler:
         Dim intNbDeckElements As Short
 
         ' Read before DCal is opened, matching where Save wrote it.
-        m_blnPressStationPresent = CBool(aPersistObject.LoadIntegerField("ScPS"))
+        m_blnPressStationPresent = CBool(aPersistObject.LoadIntegerField(TAG_PRESS_STATION))
         '-- first remove all the existing objects
         RemoveAll()
         '-- load the deck setup object

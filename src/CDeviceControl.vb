@@ -216,7 +216,7 @@ EXIT_SUB:
         m_ClientCallback = DirectCast(myParent, ISciCallback)
 
         ' Every instruction ends here with error -3501 naming this component.
-        Err.Raise(-3501, , Designation & " - Unrecognized Instruction")
+        Err.Raise(ERR_NOTMY_INSTRUCTION, , Designation & " - " & ERR_NOTMY_INSTRUCTION_DESC)
 
 
 ExecuteInstruction_End:
@@ -242,7 +242,7 @@ ExecuteInstruction_Error:
         ElseIf m_eState = enumDccStates.beStatePaused Then
             m_eState = enumDccStates.beStateBusy
         ElseIf m_eState = enumDccStates.beStateUninitialized Then
-            Err.Raise(-3500, , Designation & " - Maestro Hardware Offset Compensation was not initialized")
+            Err.Raise(ERR_NO_INITIALIZE, , Designation & " - " & ERR_NO_INITIALIZE_DESC)
         End If
         Abort = Nothing
     End Function

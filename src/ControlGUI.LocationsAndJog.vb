@@ -265,7 +265,7 @@ ErrorHandler:
         ' Error handling is turned off before raising, so the new error goes to the caller instead
         ' of back into this handler. The original description is kept in the message.
         On Error GoTo 0
-        Err.Raise(-3502, , "Connecting to the Sciclone/Zephyr failed due to " & strErrMsg)
+        Err.Raise(ERR_SCICLONECONNECTFAILED, , ERR_SCICLONECONNECTFAILED_DESC & strErrMsg)
 
     End Sub
     '-------------------------------------------------------------------------------
