@@ -417,7 +417,7 @@ ErrorHandler:
     Public Sub SetXYZSpeedInJog(ByRef setJogSpeedFlag As Boolean)
 
         Dim objDevice As MileVia.Maestro.DCC.GantryDCC.CDeviceControl
-        Dim byArr As Short
+        Dim activeSpeed As Short
 
         ' -1 is passed to Jog for the default speeds. Otherwise the gantry device's active speed
         ' is used.
@@ -426,9 +426,9 @@ ErrorHandler:
             Jog.SetXYZSpeed(-1)
         Else
             objDevice = m_MyDevice.GantryDeviceControl
-            byArr = objDevice.TheActiveSpeed
-            Jog.SetXYZSpeed(byArr)
-            objDevice.TheActiveSpeed = byArr
+            activeSpeed = objDevice.TheActiveSpeed
+            Jog.SetXYZSpeed(activeSpeed)
+            objDevice.TheActiveSpeed = activeSpeed
         End If
     End Sub
 

@@ -136,12 +136,12 @@ Partial Public Class ControlGUI
 
     Private Sub RecordChanges(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs, ByVal okToUpdate As Boolean)
         Dim TeachPt As CTeachPoint
-        Dim X As Short
+        Dim index As Short
         Dim lastSelectedIndex As Short
-        X = cmdRecord.GetIndex(eventSender)
-        If Not IsNumeric(txtX.Item(X).Text) _
-        Or Not IsNumeric(txtY.Item(X).Text) _
-        Or Not IsNumeric(txtZ.Item(X).Text) Then
+        index = cmdRecord.GetIndex(eventSender)
+        If Not IsNumeric(txtX.Item(index).Text) _
+        Or Not IsNumeric(txtY.Item(index).Text) _
+        Or Not IsNumeric(txtZ.Item(index).Text) Then
             MsgBox("X,Y or Z is not numeric. Please adjust accordingly.", MsgBoxStyle.OKOnly, POPUP_TITLE)
             Exit Sub
         End If
@@ -154,10 +154,10 @@ Partial Public Class ControlGUI
         ' relative and absolute values are equal. The other indexes are 1 deck location, 2 device,
         ' 3 array and 4 point sequence, and they are recorded relative to the reference teach
         ' point.
-        If X = TAB_REF_LOC Then 'The Deck Location
-            RecordX(X, 0)
-            RecordY(X, 0)
-            RecordZ(X, 0)
+        If index = TAB_REF_LOC Then 'The Deck Location
+            RecordX(index, 0)
+            RecordY(index, 0)
+            RecordZ(index, 0)
 
             ' True is passed only when the description box names a location other than the current
             ' reference location.
@@ -166,9 +166,9 @@ Partial Public Class ControlGUI
             Else
                 ChangeReferenceLocation(False)
             End If
-            m_GantrySetupCalib.RefLocX = CSng(txtX.Item(X).Text)
-            m_GantrySetupCalib.RefLocY = CSng(txtY.Item(X).Text)
-            m_GantrySetupCalib.RefLocZ = CSng(txtZ.Item(X).Text)
+            m_GantrySetupCalib.RefLocX = CSng(txtX.Item(index).Text)
+            m_GantrySetupCalib.RefLocY = CSng(txtY.Item(index).Text)
+            m_GantrySetupCalib.RefLocZ = CSng(txtZ.Item(index).Text)
             If okToUpdate = True Then
                 RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Offsets changed for ref loc: " & m_DeckSetupCalib.ReferenceLoc))
             End If
@@ -177,7 +177,7 @@ Partial Public Class ControlGUI
             If Not IsNumeric(txtSpeed.Text) Then
                 MsgBox("Speed is not numeric. Please adjust accordingly.", MsgBoxStyle.OKOnly, POPUP_TITLE)
             Else
-                If X = TAB_DEVICES Then
+                If index = TAB_DEVICES Then
                     ' Nothing is recorded until a device is selected. The message differs when the
                     ' list is empty.
                     If lstChoices.Item(0).SelectedIndex < 0 Then
@@ -188,7 +188,7 @@ Partial Public Class ControlGUI
                         End If
                         Exit Sub
                     End If
-                ElseIf X = TAB_ARRAYS Then
+                ElseIf index = TAB_ARRAYS Then
                     ' Nothing is recorded until an array is selected. The message differs when the
                     ' list is empty.
                     If lstChoices.Item(1).SelectedIndex < 0 Then
@@ -205,12 +205,12 @@ Partial Public Class ControlGUI
                 ' must all be recorded from the same reference.
                 TeachPt = GetDeckTeachPoint(m_DeckSetupCalib.ReferenceLoc)
 
-                RecordX(X, CSng(TeachPt.XaxisRel))
-                RecordY(X, CSng(TeachPt.YaxisRel))
-                RecordZ(X, CSng(TeachPt.ZaxisRel))
+                RecordX(index, CSng(TeachPt.XaxisRel))
+                RecordY(index, CSng(TeachPt.YaxisRel))
+                RecordZ(index, CSng(TeachPt.ZaxisRel))
 
 
-                If X = TAB_PT_SEQS Then
+                If index = TAB_PT_SEQS Then
                     If lstPoints.Items.Count > 0 Then
                         RecordSpeed()
                         ' RefreshPoints rebuilds the list and drops the selection, so the index is
@@ -221,13 +221,13 @@ Partial Public Class ControlGUI
                     End If
                 End If
                 If okToUpdate = True Then
-                    If X = TAB_DECK_LOCS Then
+                    If index = TAB_DECK_LOCS Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Deck location offsets changed."))
-                    ElseIf X = TAB_DEVICES Then
+                    ElseIf index = TAB_DEVICES Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Device offsets changed."))
-                    ElseIf X = TAB_ARRAYS Then
+                    ElseIf index = TAB_ARRAYS Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Array offsets changed."))
-                    ElseIf X = TAB_PT_SEQS Then
+                    ElseIf index = TAB_PT_SEQS Then
                         RaiseEvent ChangesToHOC(Me, New ChangesToHOCEventArgs("Point Sequence offsets changed."))
                     End If
 
@@ -428,17 +428,17 @@ Partial Public Class ControlGUI
     End Sub
 
     Private Sub cmdTaughtPos_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTaughtPos.Click
-        Dim X As Short
-        X = cmdTaughtPos.GetIndex(eventSender)
+        Dim index As Short
+        index = cmdTaughtPos.GetIndex(eventSender)
         ' All three axes must be numeric before the head is sent anywhere.
-        If Not IsNumeric(txtX.Item(X).Text) _
-        Or Not IsNumeric(txtY.Item(X).Text) _
-        Or Not IsNumeric(txtZ.Item(X).Text) Then
+        If Not IsNumeric(txtX.Item(index).Text) _
+        Or Not IsNumeric(txtY.Item(index).Text) _
+        Or Not IsNumeric(txtZ.Item(index).Text) Then
             MsgBox("X,Y or Z is not numeric. Please adjust accordingly.", MsgBoxStyle.OKOnly, POPUP_TITLE)
         Else
             ' The same coordinates are given to SetXYZ and then to GoToReference.
-            Jog.SetXYZ(CSng(txtX.Item(X).Text), CSng(txtY.Item(X).Text), CSng(txtZ.Item(X).Text))
-            Jog.GoToReference(CSng(txtX.Item(X).Text), CSng(txtY.Item(X).Text), CSng(txtZ.Item(X).Text))
+            Jog.SetXYZ(CSng(txtX.Item(index).Text), CSng(txtY.Item(index).Text), CSng(txtZ.Item(index).Text))
+            Jog.GoToReference(CSng(txtX.Item(index).Text), CSng(txtY.Item(index).Text), CSng(txtZ.Item(index).Text))
         End If
     End Sub
 
