@@ -158,12 +158,7 @@ USE_DEFAULT:
     End Sub
 
     Public Function GetHeadElementEnum() As enumDCCs
-        Dim eDesignation As enumDCCs
-
-        eDesignation = GetDCCEnum(Me.m_LocationTeaching.Designation)
-
-        Return eDesignation
-
+        Return GetDCCEnum(Me.m_LocationTeaching.Designation)
     End Function
 
 
