@@ -6,8 +6,6 @@ Imports MileVia.Maestro.JogGantryControl
 Imports MileVia.Maestro.DeckLayoutUI
 
 Partial Public Class ControlGUI
-    Inherits System.Windows.Forms.UserControl
-    Implements IDvDeviceControlGUI, IDvSetupCalibrationGUI, IGActiveXCtrlTypeGUI
 
 #Region " Form Update Functions (UpdateXYZLimitToSysControllerFromUI()) "
 

@@ -1,5 +1,4 @@
 Partial Class ControlGUI
-    Inherits System.Windows.Forms.UserControl
 
     Friend WithEvents cmdTeachTip As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
     Friend WithEvents cmdTaughtPos As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray

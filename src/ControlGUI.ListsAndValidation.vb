@@ -2,10 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class ControlGUI
-    Inherits System.Windows.Forms.UserControl
-    Implements MileVia.Shared.DCCInterfaces.IDvDeviceControlGUI
-    Implements MileVia.Shared.DCCInterfaces.IDvSetupCalibrationGUI
-    Implements MileVia.Shared.GeneralInterfaces.IGActiveXCtrlTypeGUI
 
     Private m_IsInvalidDataEntry As Boolean = False
     Private m_DisplayErrorMessage As Boolean = True

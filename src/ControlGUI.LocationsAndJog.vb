@@ -5,8 +5,6 @@ Imports MileVia.Maestro.JogGantryControl
 Imports MileVia.Maestro.DeckLayoutUI
 
 Partial Public Class ControlGUI
-    Inherits System.Windows.Forms.UserControl
-    Implements IDvSetupCalibrationGUI, IDvDeviceControlGUI, MileVia.Shared.GeneralInterfaces.IGActiveXCtrlTypeGUI
     '-------------------------------------------------------------------------------
     'Declarations
     '-------------------------------------------------------------------------------

@@ -5,7 +5,6 @@ Imports System.Math
 Imports Microsoft.VisualBasic.Compatibility.VB6
 
 Partial Public Class ControlGUI
-    Inherits System.Windows.Forms.UserControl
 
     Private Sub cmdDeletePoint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDeletePoint.Click
         Dim PointSeq As CPointSequence

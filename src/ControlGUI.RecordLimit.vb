@@ -8,10 +8,6 @@ Imports MileVia.Shared.DCCInterfaces
 Imports MileVia.Maestro.MaestroInterfaces
 
 Partial Public Class ControlGUI
-    Inherits System.Windows.Forms.UserControl
-    Implements IDvDeviceControlGUI
-    Implements IDvSetupCalibrationGUI
-    Implements IGActiveXCtrlTypeGUI
 
 #Region "Events"
 #End Region
